@@ -112,7 +112,6 @@ Public Class FormTests
 
     <Fact>
     Public Sub CloseImageHidesItsForm()
-        SetPath(Path.GetTempPath())
         For Each f As Form In New Form() {SolneVex.My.Forms.mainForm, SolneVex.My.Forms.Help, SolneVex.My.Forms.About}
             f.Show()
             Raise(f.Controls("PictureBox1"), "OnClick")
