@@ -10,8 +10,8 @@ Public Class mainForm
        ByVal maximumWorkingSetSize As Integer) As Integer
 
     Private Sub mainForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim screenWidth As Integer = Screen.PrimaryScreen.WorkingArea.Width
-        Dim screenHeight As Integer = Screen.PrimaryScreen.WorkingArea.Height
+        Dim screenWidth As Integer = Screen.PrimaryScreen.WorkingArea.Right
+        Dim screenHeight As Integer = Screen.PrimaryScreen.WorkingArea.Bottom
         NotifyIcon1.Visible = True
 
         ' Pins the popup 5 px inside the bottom-right corner of the working area, which excludes

@@ -93,6 +93,9 @@ Public Class setForm
         Dim value1, value2 As String
         Dim key As RegistryKey
         f = WebBrowser1.Document
+        ' Setting DocumentText first navigates to a blank page, before the generated page and its
+        ' selects exist; that navigation is left to go on.
+        If f Is Nothing OrElse f.All.Item("setTime") Is Nothing Then Exit Sub
         value1 = f.All.Item("setTime").GetAttribute("value")
         value2 = f.All.Item("setStart").GetAttribute("value")
 
@@ -109,6 +112,7 @@ Public Class setForm
             If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", "SolneVex Daily Verse", Nothing) Is Nothing = False Then
                 key = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
                 key.DeleteValue("SolneVex Daily Verse")
+                key.Close()
             End If
         End If
         ' The saved value is in hours and the interval is in milliseconds. For example, 6 gives 6
@@ -124,7 +128,9 @@ Public Class setForm
     ''' </summary>
     Function loadReg() As String 'load regKey
 
-        If Registry.CurrentUser.OpenSubKey("SolneVex") Is Nothing = False Then
+        Dim key As RegistryKey = Registry.CurrentUser.OpenSubKey("SolneVex")
+        If key Is Nothing = False Then
+            key.Close()
             If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\SolneVex", "Path", Nothing) Is Nothing Then My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SolneVex", "Path", Environment.CurrentDirectory)
 
             If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\SolneVex", "Time", Nothing) Is Nothing = False Then
@@ -134,7 +140,7 @@ Public Class setForm
                 Return ("6")
             End If
         Else
-            Registry.CurrentUser.CreateSubKey("SolneVex")
+            Registry.CurrentUser.CreateSubKey("SolneVex").Close()
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SolneVex", "Time", "6")
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SolneVex", "Path", Environment.CurrentDirectory)
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", "SolneVex Daily Verse", Application.ExecutablePath.ToString)

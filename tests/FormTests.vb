@@ -10,8 +10,8 @@ Public Class FormTests
     End Function
 
     ' Raises an event through the control's own protected On<name> method, as a click or a tick does.
-    Private Shared Sub Raise(ByVal target As Object, ByVal method As String)
-        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, New Object() {EventArgs.Empty})
+    Private Shared Sub Raise(ByVal target As Object, ByVal method As String, Optional ByVal args As EventArgs = Nothing)
+        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, New Object() {If(args, EventArgs.Empty)})
     End Sub
 
     Private Shared Sub SetPath(ByVal folder As String)
@@ -108,6 +108,13 @@ Public Class FormTests
         settings.startSet()
         Assert.Null(Field(settings, "m1"))
         Assert.Equal("selected ", Field(settings, "m2"))
+
+        ' Setting the page first navigates to a blank page, before its selects exist: that
+        ' navigation goes on and nothing is saved.
+        Dim blank As New WebBrowserNavigatingEventArgs(New Uri("about:blank"), "")
+        Raise(settings.WebBrowser1, "OnNavigating", blank)
+        Assert.False(blank.Cancel)
+        Assert.Equal("3", Registry.GetValue(Key, "Time", Nothing))
     End Sub
 
     <Fact>
