@@ -10,13 +10,13 @@ Public Class mainForm
        ByVal maximumWorkingSetSize As Integer) As Integer
 
     Private Sub mainForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim screenWidth As Integer = Screen.PrimaryScreen.WorkingArea.Right
-        Dim screenHeight As Integer = Screen.PrimaryScreen.WorkingArea.Bottom
+        Dim screenRight As Integer = Screen.PrimaryScreen.WorkingArea.Right
+        Dim screenBottom As Integer = Screen.PrimaryScreen.WorkingArea.Bottom
         NotifyIcon1.Visible = True
 
         ' Pins the popup 5 px inside the bottom-right corner of the working area, which excludes
         ' the taskbar.
-        Me.Location = New Point(screenWidth - Me.Width - 5, screenHeight - Me.Height - 5)
+        Me.Location = New Point(screenRight - Me.Width - 5, screenBottom - Me.Height - 5)
         ' The stored setting is in hours and becomes milliseconds. For example, 2 gives 2 * 3600 *
         ' 1000 = 7,200,000. It must be 1 to 596: 0 is rejected by Timer.Interval, and 597 or more
         ' overflows Integer.
@@ -86,8 +86,8 @@ Public Class mainForm
             End Using
             ' Each line is expected as sura%ayat%text. Fewer than three fields throws
             ' IndexOutOfRangeException, which the Catch handles.
-            Dim temp() As String = line.Split("%")
-            Me.WebBrowser1.DocumentText = ("<html><meta http-equiv='Content-Type' content='text/html; charset=utf-8'><meta http-equiv='Content-Language' content='fa'><STYLE TYPE='text/css'>.DF {FONT-SIZE: 8pt; FONT-FAMILY: Tahoma; text-align:right; text-direction:rtl; padding:2px}.DF A:link { FONT-SIZE: 8pt; COLOR:#000080; FONT-FAMILY: Tahoma; TEXT-DECORATION: none }.DF A:visited { FONT-SIZE: 8pt; COLOR: #000080; FONT-FAMILY: Tahoma; TEXT-DECORATION: none }.DF A:hover { FONT-SIZE: 8pt; COLOR: #176200; FONT-FAMILY: Tahoma; TEXT-DECORATION: underline }</STYLE><body><div dir=rtl class='DF'><a href='http://www.verse-site.example/data/show.php?user=far&lang=far&sura=" + temp(0) + "&ayat=" + temp(1) + "' target='_blank'>&#1587;&#1608;&#1585;&#1607; " + temp(0) + " &#1570;&#1610;&#1607; " + temp(1) + "</a><br>" + temp(2) + "</div></body></html>")
+            Dim fields() As String = line.Split("%")
+            Me.WebBrowser1.DocumentText = ("<html><meta http-equiv='Content-Type' content='text/html; charset=utf-8'><meta http-equiv='Content-Language' content='fa'><STYLE TYPE='text/css'>.DF {FONT-SIZE: 8pt; FONT-FAMILY: Tahoma; text-align:right; text-direction:rtl; padding:2px}.DF A:link { FONT-SIZE: 8pt; COLOR:#000080; FONT-FAMILY: Tahoma; TEXT-DECORATION: none }.DF A:visited { FONT-SIZE: 8pt; COLOR: #000080; FONT-FAMILY: Tahoma; TEXT-DECORATION: none }.DF A:hover { FONT-SIZE: 8pt; COLOR: #176200; FONT-FAMILY: Tahoma; TEXT-DECORATION: underline }</STYLE><body><div dir=rtl class='DF'><a href='http://www.verse-site.example/data/show.php?user=far&lang=far&sura=" + fields(0) + "&ayat=" + fields(1) + "' target='_blank'>&#1587;&#1608;&#1585;&#1607; " + fields(0) + " &#1570;&#1610;&#1607; " + fields(1) + "</a><br>" + fields(2) + "</div></body></html>")
         Catch ex As Exception
             ' Covers a missing file, a short file and a malformed line alike.
             Me.WebBrowser1.DocumentText = "Cannot Open the Database. Please Reinstall the program."

@@ -1,7 +1,7 @@
 Imports Microsoft.Win32
 Public Class setForm
 
-    Private lineSet As Short
+    Private storedTime As Short
     Private r1, r2, r3, r4, r5, r6, m1, m2 As String
 
     Private Sub setForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -23,17 +23,17 @@ Public Class setForm
         m1 = Nothing
         m2 = Nothing
         ' Any stored value other than 1, 4, 6, 12 or 48 falls through to the 24 hour option.
-        lineSet = loadReg()
-        If lineSet = 1 Then
+        storedTime = loadReg()
+        If storedTime = 1 Then
             ' The trailing space keeps the attribute apart from the following "value=".
             r1 = "selected "
-        ElseIf lineSet = 4 Then
+        ElseIf storedTime = 4 Then
             r2 = "selected "
-        ElseIf lineSet = 6 Then
+        ElseIf storedTime = 6 Then
             r3 = "selected "
-        ElseIf lineSet = 12 Then
+        ElseIf storedTime = 12 Then
             r4 = "selected "
-        ElseIf lineSet = 48 Then
+        ElseIf storedTime = 48 Then
             r6 = "selected "
         Else
             r5 = "selected "
@@ -89,23 +89,23 @@ Public Class setForm
     ''' </summary>
     Private Sub webBrowser1_Navigating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserNavigatingEventArgs) Handles WebBrowser1.Navigating
 
-        Dim f As HtmlDocument
-        Dim value1, value2 As String
+        Dim page As HtmlDocument
+        Dim timeValue, startValue As String
         Dim key As RegistryKey
-        f = WebBrowser1.Document
+        page = WebBrowser1.Document
         ' Setting DocumentText first navigates to a blank page, before the generated page and its
         ' selects exist; that navigation is left to go on.
-        If f Is Nothing OrElse f.All.Item("setTime") Is Nothing Then Exit Sub
-        value1 = f.All.Item("setTime").GetAttribute("value")
-        value2 = f.All.Item("setStart").GetAttribute("value")
+        If page Is Nothing OrElse page.All.Item("setTime") Is Nothing Then Exit Sub
+        timeValue = page.All.Item("setTime").GetAttribute("value")
+        startValue = page.All.Item("setStart").GetAttribute("value")
 
         ' Hours are stored as text, in the same form that loadReg returns.
-        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SolneVex", "Time", value1)
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SolneVex", "Time", timeValue)
         e.Cancel = True
 
         ' Option '1' means start with Windows, which writes this executable's path under the Run
         ' key.
-        If CInt(value2) = 1 Then
+        If CInt(startValue) = 1 Then
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", "SolneVex Daily Verse", Application.ExecutablePath.ToString)
         Else
             ' DeleteValue throws if the value does not exist, so it is only removed when present.
@@ -118,7 +118,7 @@ Public Class setForm
         ' The saved value is in hours and the interval is in milliseconds. For example, 6 gives 6
         ' * 3600 * 1000 = 21,600,000 ms, and the largest option, 48, gives 172,800,000 ms, which
         ' still fits in an Integer.
-        mainForm.Timer1.Interval = CInt(value1) * 3600 * 1000
+        mainForm.Timer1.Interval = CInt(timeValue) * 3600 * 1000
         Me.Visible = False
     End Sub
 
