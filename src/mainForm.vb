@@ -22,7 +22,7 @@ Public Class mainForm
         ' overflows Integer.
         Timer1.Interval = CInt(My.Forms.setForm.loadReg()) * 3600 * 1000
         Me.ShowRandomVerse()
-        Me.FlushMemory()
+        FlushMemory()
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
@@ -65,7 +65,7 @@ Public Class mainForm
         My.Forms.Help.Visible = False
         My.Forms.setForm.Visible = False
         Me.Visible = True
-        Me.FlushMemory()
+        FlushMemory()
     End Sub
 
     Public Sub ShowRandomVerse()
@@ -96,8 +96,7 @@ Public Class mainForm
     End Sub
 
     Private Sub UpdateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateToolStripMenuItem.Click
-        Dim site as String = "http://www.verse-site.example/download/dailyverse.php?ver=1"
-        Process.Start(site)
+        Process.Start("http://www.verse-site.example/download/dailyverse.php?ver=1")
     End Sub
 
     Private Sub HelpToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpToolStripMenuItem.Click

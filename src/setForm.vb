@@ -106,10 +106,10 @@ Public Class setForm
         ' Option '1' means start with Windows, which writes this executable's path under the Run
         ' key.
         If CInt(startValue) = 1 Then
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", "SolneVex Daily Verse", Application.ExecutablePath.ToString)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", "SolneVex Daily Verse", Application.ExecutablePath)
         Else
             ' DeleteValue throws if the value does not exist, so it is only removed when present.
-            If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", "SolneVex Daily Verse", Nothing) Is Nothing = False Then
+            If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", "SolneVex Daily Verse", Nothing) IsNot Nothing Then
                 key = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
                 key.DeleteValue("SolneVex Daily Verse")
                 key.Close()
@@ -129,11 +129,11 @@ Public Class setForm
     Function loadReg() As String 'load regKey
 
         Dim key As RegistryKey = Registry.CurrentUser.OpenSubKey("SolneVex")
-        If key Is Nothing = False Then
+        If key IsNot Nothing Then
             key.Close()
             If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\SolneVex", "Path", Nothing) Is Nothing Then My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SolneVex", "Path", Environment.CurrentDirectory)
 
-            If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\SolneVex", "Time", Nothing) Is Nothing = False Then
+            If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\SolneVex", "Time", Nothing) IsNot Nothing Then
                 Return My.Computer.Registry.GetValue("HKEY_CURRENT_USER\SolneVex", "Time", Nothing)
             Else
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SolneVex", "Time", "6")
@@ -143,7 +143,7 @@ Public Class setForm
             Registry.CurrentUser.CreateSubKey("SolneVex").Close()
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SolneVex", "Time", "6")
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SolneVex", "Path", Environment.CurrentDirectory)
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", "SolneVex Daily Verse", Application.ExecutablePath.ToString)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", "SolneVex Daily Verse", Application.ExecutablePath)
             Return ("6")
         End If
 
